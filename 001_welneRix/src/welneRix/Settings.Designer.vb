@@ -1,0 +1,16 @@
+Namespace welneRix
+Namespace Properties
+    <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator", "15.0.1.0")>  _
+    Friend NotInheritable Class Settings
+        Inherits Global.System.Configuration.ApplicationSettingsBase
+        
+        Private Shared defaultInstance As Settings = CType(Global.System.Configuration.ApplicationSettingsBase.Synchronized(New Settings()),Settings)
+        
+        Public Shared ReadOnly Property [Default]() As Settings
+            Get
+                Return defaultInstance
+            End Get
+        End Property
+    End Class
+End Namespace
+End Namespace
