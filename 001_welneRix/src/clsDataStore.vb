@@ -1,6 +1,6 @@
 Imports System.Data.OleDb
 
-Public Class clsDataStore
+Partial Public Class clsDataStore
 
     ''' <summary>
     ''' Picks the provider on every call: SqlClient when ValidationCode is 3 or SessionStatus is 4,

@@ -593,7 +593,7 @@ Partial Class frmControlPanel
         'picImage
         '
         Me.picImage.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.picImage.Image = Global.My.Resources.Resources.PictureBox1_Image
+        Me.picImage.Image = Global.welneRix.Properties.Resources.PictureBox1_Image
         Me.picImage.ImageLocation = ""
         Me.picImage.Location = New System.Drawing.Point(157, 65)
         Me.picImage.Name = "picImage"

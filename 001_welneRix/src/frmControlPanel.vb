@@ -46,7 +46,7 @@ Partial Public Class frmControlPanel
 
             ' Single quotes are doubled so a path such as C:\Staff's Logs stays inside the SQL
             ' string literal.
-            Dim updSQL As String = "update config set value='" & fpath.Replace("'", "''") & "' where config='BELL-Actual Audit Trail Path'" & 3
+            Dim updSQL As String = "update config set value='" & fpath.Replace("'", "''") & "' where config='BELL-Actual Audit Trail Path'"
             clsDataStore.Access.UpdateStatement(updSQL)
             ' The backup setting is set only after the database update returns. If the update
             ' throws, neither the backup path nor the success message is reached.
@@ -101,7 +101,7 @@ Partial Public Class frmControlPanel
 
             Dim SQL As String
 
-            SQL = "select value from config where config='" & ClsFieldParser.FieldIsNull("BELL-Actual Audit Trail Path", "") & "'" & 3
+            SQL = "select value from config where config='BELL-Actual Audit Trail Path'"
 
             Dim fpath As String = clsDataStore.Access.GetSingleValue(SQL)
             txtPath.Text = IIf(IsDBNull(fpath), "", fpath)

@@ -297,7 +297,7 @@ Public Class frmLogin
 
     Private Sub PerformLogin()
         Try
-            AppState2.ActiveConnectionString(txtUserName.Text)
+            AppState2.ActiveConnectionString = txtUserName.Text
 
             If LoginAttempt < 3 Then  'This can be changed in future to request in the database
                 'Here The Validation Starts For The Login Form

@@ -65,7 +65,7 @@ Partial Class frmMain
         '
         Me.ManageMasterToolStripMenuItem.BackColor = System.Drawing.SystemColors.InactiveCaption
         Me.ManageMasterToolStripMenuItem.ForeColor = System.Drawing.Color.Black
-        Me.ManageMasterToolStripMenuItem.Image = Global.My.Resources.Resources.Master_icon24_1
+        Me.ManageMasterToolStripMenuItem.Image = Global.welneRix.Properties.Resources.Master_icon24_1
         Me.ManageMasterToolStripMenuItem.Name = "ManageMasterToolStripMenuItem"
         Me.ManageMasterToolStripMenuItem.Size = New System.Drawing.Size(77, 28)
         Me.ManageMasterToolStripMenuItem.Text = "Manage"
@@ -76,7 +76,7 @@ Partial Class frmMain
         Me.AdministrationToolStripMenuItem.BackColor = System.Drawing.SystemColors.InactiveCaption
         Me.AdministrationToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu_SwitchUser, Me.ControlPanelToolStripMenuItem1})
         Me.AdministrationToolStripMenuItem.ForeColor = System.Drawing.Color.Black
-        Me.AdministrationToolStripMenuItem.Image = Global.My.Resources.Resources.admin_icon24_3
+        Me.AdministrationToolStripMenuItem.Image = Global.welneRix.Properties.Resources.admin_icon24_3
         Me.AdministrationToolStripMenuItem.ImageScaling = System.Windows.Forms.ToolStripItemImageScaling.None
         Me.AdministrationToolStripMenuItem.Name = "AdministrationToolStripMenuItem"
         Me.AdministrationToolStripMenuItem.Size = New System.Drawing.Size(79, 28)
@@ -141,7 +141,7 @@ Partial Class frmMain
         '
         Me.HelpToolStripMenuItem2.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.HelpContentsToolStripMenuItem, Me.PlayClipToolStripMenuItem, Me.AboutToolStripMenuItem})
         Me.HelpToolStripMenuItem2.ForeColor = System.Drawing.Color.Black
-        Me.HelpToolStripMenuItem2.Image = Global.My.Resources.Resources.Help_icon24_1
+        Me.HelpToolStripMenuItem2.Image = Global.welneRix.Properties.Resources.Help_icon24_1
         Me.HelpToolStripMenuItem2.Name = "HelpToolStripMenuItem2"
         Me.HelpToolStripMenuItem2.Size = New System.Drawing.Size(64, 28)
         Me.HelpToolStripMenuItem2.Text = "Help"
@@ -163,6 +163,7 @@ Partial Class frmMain
         Me.PlayClipToolStripMenuItem.Name = "PlayClipToolStripMenuItem"
         Me.PlayClipToolStripMenuItem.Size = New System.Drawing.Size(125, 22)
         Me.PlayClipToolStripMenuItem.Text = "Help"
+        AddHandler Me.PlayClipToolStripMenuItem.Click, AddressOf Me.PlayClipToolStripMenuItem_Click
         '
         'AboutToolStripMenuItem
         '
@@ -187,7 +188,7 @@ Partial Class frmMain
         'ExitToolStripMenuItem
         '
         Me.ExitToolStripMenuItem.ForeColor = System.Drawing.Color.Black
-        Me.ExitToolStripMenuItem.Image = Global.My.Resources.Resources.Exit_icon24
+        Me.ExitToolStripMenuItem.Image = Global.welneRix.Properties.Resources.Exit_icon24
         Me.ExitToolStripMenuItem.Name = "ExitToolStripMenuItem"
         Me.ExitToolStripMenuItem.Size = New System.Drawing.Size(60, 28)
         Me.ExitToolStripMenuItem.Text = "Exit"

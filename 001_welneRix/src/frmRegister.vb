@@ -26,7 +26,7 @@ Public Class frmRegister
     Private Sub frmRegister_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Cursor = Cursors.WaitCursor
         Try
-            Me.Icon = My.Resources.program
+            Me.Icon = welneRix.Properties.Resources.program
             ' These product boxes are read-only and seeded from StartupHelpers. FillData
             ' overwrites them when the licence is registered.
             txtProName.Text = StartupHelpers.GetLicenseKey()

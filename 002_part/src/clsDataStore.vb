@@ -8,7 +8,7 @@ Imports System.Data.Common
 ''' statement reuses it and joins Transaction. While it is Nothing, each call opens its own
 ''' connection and closes it before returning.
 ''' </summary>
-Public Class clsDataStore
+Partial Public Class clsDataStore
 
     ''' <summary>
     ''' Shared by all statement methods. When it is not Nothing, calls run on it instead of opening
@@ -208,7 +208,7 @@ Public Class clsDataStore
             ' transaction, so the id query runs in the session that did the insert.
             DbCommand.ExecuteNonQuery()
 
-            DbCommand.CommandText = ""
+            DbCommand.CommandText = "SELECT @@IDENTITY"
             ' The result passes through CInt, so the id must fit in Integer range even though Long
             ' is returned. A DBNull result throws InvalidCastException.
             Dim newId As Long = CInt(DbCommand.ExecuteScalar())
@@ -488,9 +488,9 @@ Public Class clsDataStore
                 _SpParamsTable.Columns.Add("")
             End If
             newRow = _SpParamsTable.NewRow()
-            ' The two columns are set by position in SpFill; see rows 477 and 478.
-            newRow("") = ParameterName
-            newRow("") = ParameterValue
+            ' The two columns are set and read by position, as SpFill reads them.
+            newRow(0) = ParameterName
+            newRow(1) = ParameterValue
             _SpParamsTable.Rows.Add(newRow)
         Catch ex As Exception
             Throw ex

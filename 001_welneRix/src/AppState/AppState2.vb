@@ -21,6 +21,13 @@ Module AppState2
 
     Public Property ActiveConnectionString As String
 
+    ''' <summary>
+    ''' Row IDs of the settings tables; General keeps the backup path at ID 3.
+    ''' </summary>
+    Public Enum RecordKind
+        Backup = 3
+    End Enum
+
 
     ''' <summary>
     ''' This and the next two routines act only on the Activation row whose ID is

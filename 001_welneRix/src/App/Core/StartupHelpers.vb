@@ -33,8 +33,8 @@ Module StartupHelpers
     Public _reportHeader As String
 
     Public Enum MainFormKind
-        Primary = 0
-        Secondary = 1
+        Normal = 0
+        Login = 1
     End Enum
 
     ''' <summary>
@@ -157,9 +157,9 @@ Module StartupHelpers
             ActiveForm = Nothing
 
             Select Case Where
-                Case MainFormKind.Primary
+                Case MainFormKind.Normal
                     ActiveForm = frmMain
-                Case MainFormKind.Secondary
+                Case MainFormKind.Login
                     ActiveForm = frmMain
             End Select
         Catch ex As Exception
@@ -341,8 +341,8 @@ Module StartupHelpers
             sHostPath = ""
             Fecha = ""
             Fecha1 = ""
-            ' The certificate path is the application directory with a looked-up suffix appended
-            ' directly, so that suffix must carry its own separator.
+            ' The certificate path is the application directory, which ends with a separator, with
+            ' a looked-up file name appended.
             pathCertificationVGD1 = Paths.AppPaths.AppDirectory & ResourceKeyLookup.GetString(282)
             CurrentLicense = New License(sHostPath, pathCertificationVGD1, Fecha, Fecha1, License.edbtype.Ventas, ResourceKeyLookup.GetString(376))
             ' LoadValues must run before LicenseType is read, because the Select depends on it.
@@ -399,6 +399,23 @@ Module StartupHelpers
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, ResourceKeyLookup.GetString(48))
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Readies the login window for a second login in this run: frmLogin's Load reads
+    ''' SessionStatus 2 as the second instance.
+    ''' </summary>
+    Public Sub PrepareLogin()
+        AppState.AppState2.SessionStatus = 2
+        ActiveForm = New frmLogin()
+    End Sub
+
+    ''' <summary>
+    ''' Runs once the login has read the backup path: the rest of the settings come from the
+    ''' database here.
+    ''' </summary>
+    Public Sub Create_dbReadComplete()
+        LoadCurrencyFromDb()
     End Sub
 
     Public Sub LoadCurrencyFromDb()
