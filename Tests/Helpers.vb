@@ -59,11 +59,16 @@ End Class
 ''' Reaches the controls of a form by their designer names and runs its message loop.
 ''' </summary>
 Public Module Ui
+    Private Const Declared As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly
+
     Public Function Part(Of T)(ByVal owner As Object, ByVal name As String) As T
         Dim type As Type = owner.GetType()
         Do
-            Dim f As FieldInfo = type.GetField(name, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance Or BindingFlags.DeclaredOnly)
+            Dim f As FieldInfo = type.GetField(name, Declared)
             If f IsNot Nothing Then Return CType(f.GetValue(owner), T)
+            ' A control declared WithEvents is a property over a hidden field.
+            Dim p As PropertyInfo = type.GetProperty(name, Declared)
+            If p IsNot Nothing Then Return CType(p.GetValue(owner), T)
             type = type.BaseType
         Loop
     End Function
@@ -92,13 +97,15 @@ End Module
 ''' Makes the program's database anew from the schema that ships with it.
 ''' </summary>
 Public Module TestDb
-    Public ReadOnly Property File As String = Paths.AppPaths.AppDirectory & "BB_DAT.mdb"
+    Public ReadOnly Property DatabaseFile As String = Paths.AppPaths.AppDirectory & "BB_DAT.mdb"
 
     Public Sub Fresh()
         AppState.AppState2.ValidationCode = 0
         AppState.AppState2.SessionStatus = 1
-        If IO.File.Exists(File) Then IO.File.Delete(File)
-        Using connection As New SqliteConnection("Data Source=" & File)
+        If IO.File.Exists(DatabaseFile) Then IO.File.Delete(DatabaseFile)
+        IO.Directory.CreateDirectory(Paths.AppPaths.AppDirectory & "Data")
+        IO.Directory.CreateDirectory(Paths.AppPaths.AppDirectory & "Files")
+        Using connection As New SqliteConnection("Data Source=" & DatabaseFile)
             connection.Open()
             Using command As New SqliteCommand(IO.File.ReadAllText(Paths.AppPaths.AppDirectory & "BB_DAT.sql"), connection)
                 command.ExecuteNonQuery()

@@ -19,21 +19,44 @@ Public Module Scenarios
                                Ui.Click(login, "btnLogin")
                            Next
                        End Sub
+            Case "register-fourth-try"
+                Return Sub()
+                           App.Core.StartupHelpers.InitializeLicense()
+                           Dim register As New frmRegister()
+                           register.Show()
+                           For Each box As String In {"txtCusName", "txtCont", "txtAddress", "txtTRNo", "txtEmail", "txtCusIDProID"}
+                               Ui.Part(Of TextBox)(register, box).Text = "x"
+                           Next
+                           Ui.Part(Of CheckBox)(register, "chkIsOldLicSerials").Checked = True
+                           For i As Integer = 1 To 4
+                               Ui.Click(register, "tlbtAdd")
+                           Next
+                       End Sub
+            Case "restore"
+                Return Sub()
+                           Dim main As New frmMain()
+                           main.Show()
+                           Ui.Click(main, "SubjectsToolStripMenuItem1")
+                       End Sub
         End Select
         Throw New ArgumentException(name)
     End Function
 
     ''' <summary>
-    ''' Runs the scenario in a new process and gives its exit code and what it printed.
+    ''' Runs the scenario in a new process and gives its exit code and what it printed; a process
+    ''' that has not ended after 30 seconds is stopped and gives -1.
     ''' </summary>
-    Public Function RunAlone(ByVal name As String) As Tuple(Of Integer, String)
-        Dim start As New ProcessStartInfo("mono", """" & GetType(Scenarios).Assembly.Location & """ " & name)
+    Public Function RunAlone(ByVal name As String, Optional ByVal chosenPath As String = "") As Tuple(Of Integer, String)
+        Dim start As New ProcessStartInfo("mono", """" & GetType(Scenarios).Assembly.Location & """ " & name & " """ & chosenPath & """")
         start.UseShellExecute = False
         start.RedirectStandardOutput = True
         Using child As Process = Process.Start(start)
-            Dim output As String = child.StandardOutput.ReadToEnd()
-            child.WaitForExit(60000)
-            Return Tuple.Create(child.ExitCode, output)
+            If Not child.WaitForExit(30000) Then
+                child.Kill()
+                child.WaitForExit()
+                Return Tuple.Create(-1, child.StandardOutput.ReadToEnd())
+            End If
+            Return Tuple.Create(child.ExitCode, child.StandardOutput.ReadToEnd())
         End Using
     End Function
 End Module

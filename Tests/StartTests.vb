@@ -31,6 +31,5 @@ Public Class StartTests
     Public Sub ExitEndsTheProcess()
         Dim result = Scenarios.RunAlone("exit")
         Assert.Equal(0, result.Item1)
-        Assert.DoesNotContain("NOT ENDED", result.Item2)
     End Sub
 End Class

@@ -50,7 +50,13 @@ Namespace Infragistics.Win.Misc
 
     Public Class UltraGroupBox
         Inherits Panel
+        Implements ComponentModel.ISupportInitialize
         Private _appearance As Appearance
+
+        Public Sub BeginInit() Implements ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Public Property Appearance As Appearance
             Get
@@ -124,6 +130,12 @@ Namespace Infragistics.Win.UltraWinTabControl
 
     Public Class UltraTabControl
         Inherits TabControl
+        Implements ComponentModel.ISupportInitialize
+
+        Public Sub BeginInit() Implements ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+        Public Sub EndInit() Implements ComponentModel.ISupportInitialize.EndInit
+        End Sub
 
         Public Sub New()
             Tabs = New UltraTabsCollection(Me)
