@@ -75,7 +75,11 @@ Public Module Ui
 
     Public Sub Click(ByVal owner As Object, ByVal name As String)
         Dim item As Object = Part(Of Object)(owner, name)
-        If TypeOf item Is ToolStripItem Then DirectCast(item, ToolStripItem).PerformClick() Else DirectCast(item, Button).PerformClick()
+        If TypeOf item Is ToolStripItem Then
+            DirectCast(item, ToolStripItem).PerformClick()
+        Else
+            item.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(item, {EventArgs.Empty})
+        End If
         Pump(100)
     End Sub
 

@@ -29,7 +29,7 @@ Public Class License
     Public ReadOnly Property IsRegistered As Boolean = False
     Public ReadOnly Property IsSurrendered As Boolean = False
     Public ReadOnly Property NeedsUpdate As Boolean = False
-    Public ReadOnly Property GetExpiryDays As Long = 0
+    Public ReadOnly Property GetExpiryDays As Long = -1
 
     Public Sub New(ByVal hostPath As String, ByVal certificatePath As String, ByVal fromDate As String, ByVal toDate As String, ByVal dbType As edbtype, ByVal key As String)
     End Sub
