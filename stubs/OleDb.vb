@@ -203,7 +203,12 @@ Public Class OleDbCommand
         End Get
         Set(ByVal value As DbTransaction)
             _transaction = DirectCast(value, OleDbTransaction)
-            Inner.Transaction = If(_transaction Is Nothing, Nothing, _transaction.Inner)
+            ' SQLite's command takes no empty transaction before it has a connection.
+            If _transaction IsNot Nothing Then
+                Inner.Transaction = _transaction.Inner
+            ElseIf Inner.Connection IsNot Nothing Then
+                Inner.Transaction = Nothing
+            End If
         End Set
     End Property
     Protected Overrides ReadOnly Property DbParameterCollection As DbParameterCollection
