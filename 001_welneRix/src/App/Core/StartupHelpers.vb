@@ -407,7 +407,6 @@ Module StartupHelpers
     ''' </summary>
     Public Sub PrepareLogin()
         AppState.AppState2.SessionStatus = 2
-        ActiveForm = New frmLogin()
     End Sub
 
     ''' <summary>
