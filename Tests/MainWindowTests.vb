@@ -109,11 +109,7 @@ Public Class MainWindowTests
             Next
             Assert.Empty(dialogs.Messages)
 
-            For Each name As String In {"txtCusName", "txtCont", "txtAddress", "txtTRNo", "txtEmail"}
-                Ui.Part(Of TextBox)(register, name).Text = "x"
-            Next
-            Ui.Part(Of CheckBox)(register, "chkIsOldLicSerials").Checked = True
-            Ui.Part(Of TextBox)(register, "txtCusIDProID").Text = "12-345"
+            Scenarios.FillRegister(register)
             Ui.Click(register, "tlbtAdd")
             Assert.Equal({"The licence server refused this code."}, dialogs.Messages)
 

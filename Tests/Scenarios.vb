@@ -24,10 +24,7 @@ Public Module Scenarios
                            App.Core.StartupHelpers.InitializeLicense()
                            Dim register As New frmRegister()
                            register.Show()
-                           For Each box As String In {"txtCusName", "txtCont", "txtAddress", "txtTRNo", "txtEmail", "txtCusIDProID"}
-                               Ui.Part(Of TextBox)(register, box).Text = "x"
-                           Next
-                           Ui.Part(Of CheckBox)(register, "chkIsOldLicSerials").Checked = True
+                           FillRegister(register)
                            For i As Integer = 1 To 4
                                Ui.Click(register, "tlbtAdd")
                            Next
@@ -41,6 +38,16 @@ Public Module Scenarios
         End Select
         Throw New ArgumentException(name)
     End Function
+
+    ''' <summary>
+    ''' Fills every field that Register requires, the Pro ID among them.
+    ''' </summary>
+    Public Sub FillRegister(ByVal register As frmRegister)
+        For Each box As String In {"txtCusName", "txtCont", "txtAddress", "txtTRNo", "txtEmail", "txtCusIDProID"}
+            Ui.Part(Of TextBox)(register, box).Text = "x"
+        Next
+        Ui.Part(Of CheckBox)(register, "chkIsOldLicSerials").Checked = True
+    End Sub
 
     ''' <summary>
     ''' Runs the scenario in a new process and gives its exit code and what it printed; a process
