@@ -36,6 +36,11 @@ Public Class DataTests
         Assert.False(work.CanDeleteStatements(checks))
         work.CommitTransaction()
         Assert.Equal(5L, TestDb.Value("SELECT SubjectID FROM Subject"))
+        ' After the commit, and after a failed SpFill, each call opens a connection of its own.
+        Assert.Equal(5L, work.GetSingleValue("SELECT SubjectID FROM Subject"))
+        work.SpName = "NoSuchProcedure"
+        Assert.ThrowsAny(Of Exception)(Function() work.SpFill())
+        Assert.Null(Ui.Part(Of Object)(work, "ObjConnection"))
 
         Dim undone As New clsDataStore.Access.Transaction()
         undone.BeginTransaction()
@@ -72,6 +77,7 @@ Public Class DataTests
         committed.BeginTransaction()
         committed.InsertStatement("INSERT INTO Subject (SubjectID) VALUES (10)")
         committed.CommitTransaction()
+        Assert.Equal(2L, committed.GetSingleValue("SELECT COUNT(*) FROM Subject"))
         Dim rolledBack As clsDataStore = AccessStore()
         rolledBack.BeginTransaction()
         Assert.Equal(2, rolledBack.DeleteStatement("DELETE FROM Subject"))
@@ -88,7 +94,22 @@ Public Class DataTests
         store.SpName = "NoSuchProcedure"
         ' SQLite has no stored procedures; the queue is handed on and then emptied.
         Assert.ThrowsAny(Of Exception)(Function() store.SpFill())
+        Assert.Null(Ui.Part(Of Object)(store, "DbConnection"))
         Assert.False(New clsDataStore With {.Dbtype = clsDataStore.edbtype.Sql}.IsDBServerConnected())
+    End Sub
+
+    <Fact>
+    Public Sub InstanceStoreOpensAfreshAfterAFailedOpen()
+        TestDb.Fresh()
+        Dim missing As String = "Data Source=/missing/folder/none.mdb"
+        Dim store As New clsDataStore With {.Dbtype = clsDataStore.edbtype.Access, .Dbname = missing}
+        Assert.False(store.IsDBServerConnected())
+        store.Dbname = Paths.AppPaths.GetDataFilePath()
+        Assert.Equal(3L, store.GetSingleValue("SELECT VersionNumber FROM DBVersion"))
+        store.Dbname = missing
+        Assert.ThrowsAny(Of Exception)(Sub() store.BeginTransaction())
+        store.Dbname = Paths.AppPaths.GetDataFilePath()
+        Assert.Equal(3L, store.GetSingleValue("SELECT VersionNumber FROM DBVersion"))
     End Sub
 
     <Fact>

@@ -98,7 +98,8 @@ Public Module Ui
 End Module
 
 ''' <summary>
-''' Makes the program's database anew from the schema that ships with it.
+''' Makes the program's database, and its Data and Files folders, anew from the schema that
+''' ships with it.
 ''' </summary>
 Public Module TestDb
     Public ReadOnly Property DatabaseFile As String = Paths.AppPaths.AppDirectory & "BB_DAT.mdb"
@@ -107,8 +108,10 @@ Public Module TestDb
         AppState.AppState2.ValidationCode = 0
         AppState.AppState2.SessionStatus = 1
         If IO.File.Exists(DatabaseFile) Then IO.File.Delete(DatabaseFile)
-        IO.Directory.CreateDirectory(Paths.AppPaths.AppDirectory & "Data")
-        IO.Directory.CreateDirectory(Paths.AppPaths.AppDirectory & "Files")
+        For Each folder As String In {"Data", "Files"}
+            If IO.Directory.Exists(Paths.AppPaths.AppDirectory & folder) Then IO.Directory.Delete(Paths.AppPaths.AppDirectory & folder, True)
+            IO.Directory.CreateDirectory(Paths.AppPaths.AppDirectory & folder)
+        Next
         Using connection As New SqliteConnection("Data Source=" & DatabaseFile)
             connection.Open()
             Using command As New SqliteCommand(IO.File.ReadAllText(Paths.AppPaths.AppDirectory & "BB_DAT.sql"), connection)

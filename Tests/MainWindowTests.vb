@@ -180,6 +180,7 @@ Public Class MainWindowTests
         Dim zip As String = Path.Combine(folder, "backup.zip")
         Using archive As ZipArchive = ZipFile.Open(zip, ZipArchiveMode.Create)
             archive.CreateEntryFromFile(source, "ISIM_Mdi.mdb")
+            archive.CreateEntry("f.txt")
         End Using
         TestDb.Fresh()
         File.WriteAllText(Paths.AppPaths.AppDirectory & "Files/old.txt", "old")
@@ -188,6 +189,15 @@ Public Class MainWindowTests
         Assert.Contains("Restore database is complete.", result.Item2)
         Assert.Equal(7L, TestDb.Value("SELECT SubjectID FROM Subject"))
         Assert.Equal(4L, TestDb.Value("SELECT VersionNumber FROM DBVersion"))
-        Assert.Empty(Directory.GetFiles(Paths.AppPaths.AppDirectory & "Files"))
+        ' The files of the archive stand in Files in place of those that were there.
+        Assert.True(File.Exists(Paths.AppPaths.AppDirectory & "Files/f.txt"))
+        Assert.False(File.Exists(Paths.AppPaths.AppDirectory & "Files/old.txt"))
+    End Sub
+
+    <Fact>
+    Public Sub SwitchUserOpensTheLoginWindow()
+        Dim result = Scenarios.RunAlone("switch-user")
+        Assert.Contains("LOGIN: True", result.Item2)
+        Assert.Equal(0, result.Item1)
     End Sub
 End Class

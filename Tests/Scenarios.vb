@@ -29,6 +29,17 @@ Public Module Scenarios
                                Ui.Click(register, "tlbtAdd")
                            Next
                        End Sub
+            Case "switch-user"
+                Return Sub()
+                           App.Core.StartupHelpers.InitializeLicense()
+                           Dim main As frmMain = My.Forms.frmMain
+                           main.Show()
+                           GetType(frmMain).GetMethod("ToolStripMenuItem6_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main, {main, EventArgs.Empty})
+                           Ui.Pump(300)
+                           Dim login As frmLogin = Ui.OpenForm(Of frmLogin)()
+                           Console.WriteLine("LOGIN: " & (login IsNot Nothing AndAlso Not main.Visible))
+                           If login IsNot Nothing Then login.Close()
+                       End Sub
             Case "restore"
                 Return Sub()
                            Dim main As New frmMain()

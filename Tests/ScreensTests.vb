@@ -66,6 +66,7 @@ Public Class ScreensTests
             Assert.Equal(folder, editor.EditValue(Nothing, Nothing, "old"))
             GlobalState.PendingMessage = "T"
             Assert.Equal(folder, editor.EditValue(Nothing, Nothing, "old"))
+            Assert.Equal(folder, editor.EditValue(Nothing, Nothing, Nothing))
             GlobalState.PendingMessage = ""
             Assert.Equal("old", editor.EditValue(Nothing, Nothing, "old"))
         End Using
@@ -76,6 +77,7 @@ Public Class ScreensTests
         ' Load finds its table through the hidden strings, which give no name.
         Dim list As New welneRix.music()
         list.Show()
+        Ui.Pump(100)
         Assert.Equal(0, Ui.Part(Of DataGridView)(list, "DataGridView1").Columns.Count)
         list.Dispose()
     End Sub

@@ -181,6 +181,8 @@ Public Class ClsConditionBuilder
             Dim strResult As String = ""
 
             Dim HashToAdd As String = IsHashReq(DateWithHash)
+            ' A quote in a text value is doubled, so the value stays inside its SQL literal.
+            If condType = ClsConditionBuilder.DataType.StringType Then cond1 = (cond1 & "").Replace("'", "''")
 
             Select Case ComparisonBetween
                 Case ClsConditionBuilder.ComparisionOperator.Equals

@@ -42,7 +42,7 @@ Public Class ClsFieldParser
             End If
             If AppState.AppState2.ValidationCode = 3 Or AppState.AppState2.SessionStatus = 4 Then
 
-                filter = "IIF(ISNULL(" + Fieldname + ")," + TrueCond + ")"
+                filter = "IIF(ISNULL(" + Fieldname + ")," + TrueCond + "," + Fieldname + ")"
             Else
                 filter = "CASE WHEN  " + Fieldname + " IS NULL THEN " + TrueCond + " ELSE " + Fieldname + " END"
 
@@ -57,7 +57,7 @@ Public Class ClsFieldParser
         Try
 
             If AppState.AppState2.ValidationCode = 3 Or AppState.AppState2.SessionStatus = 4 Then
-                filter = "IIF(ISNULL(" + Fieldname + ")," & TrueCond & ")"
+                filter = "IIF(ISNULL(" + Fieldname + ")," & TrueCond & "," + Fieldname + ")"
             Else
                 ' The integer is turned into text by &. For example, field "qty" with 0 gives
                 ' "CASE WHEN qty IS NULL THEN 0 ELSE qty END".
@@ -77,10 +77,11 @@ Public Class ClsFieldParser
                 TrueCond = CBool(TrueCond)
 
 
-                filter = "IIF(ISNULL(" + Fieldname + ")," & TrueCond & ")"
+                filter = "IIF(ISNULL(" + Fieldname + ")," & TrueCond & "," + Fieldname + ")"
             Else
-                TrueCond = CInt(TrueCond)
-                filter = "CASE WHEN " + Fieldname + " IS NULL THEN " & TrueCond & " ELSE " + Fieldname + " END"
+                ' This dialect takes 1 or 0 for a Boolean.
+                Dim TrueValue As Integer = If(TrueCond, 1, 0)
+                filter = "CASE WHEN " + Fieldname + " IS NULL THEN " & TrueValue & " ELSE " + Fieldname + " END"
 
             End If
         Catch ex As Exception
@@ -100,47 +101,48 @@ Public Class ClsFieldParser
 
 
                 ' The CONVERT style numbers pair up: 3/103, 12/112 and 6/106 are the same layout
-                ' without and with the century. An enum value not listed leaves formatstring as
-                ' Nothing, and Nothing is returned.
+                ' without and with the century. The style fixes the separator, so seperator is not
+                ' used here. An enum value not listed leaves formatstring as Nothing, and Nothing is
+                ' returned.
                 Select Case dateformat
                     Case dateformat.ddMMyy
-                        formatstring = "CONVERT(DATETIME," + Fieldname + ",isnull(" + seperator + ",'') + isnull(" + seperator + ",'') + 3)"
+                        formatstring = "CONVERT(DATETIME," + Fieldname + ",3)"
 
                     Case dateformat.ddMMyyyy
-                        formatstring = "CONVERT(DATETIME," + Fieldname + ",isnull(" + seperator + ",'') + isnull(" + seperator + ",'') + 103)"
+                        formatstring = "CONVERT(DATETIME," + Fieldname + ",103)"
 
                     Case dateformat.yyMMdd
-                        formatstring = "CONVERT(DATETIME," + Fieldname + ",isnull(" + seperator + ",'') + isnull(" + seperator + ",'') + 12)"
+                        formatstring = "CONVERT(DATETIME," + Fieldname + ",12)"
 
                     Case dateformat.yyyyMMdd
-                        formatstring = "CONVERT(DATETIME," + Fieldname + ",isnull(" + seperator + ",'') + isnull(" + seperator + ",'') + 112)"
+                        formatstring = "CONVERT(DATETIME," + Fieldname + ",112)"
 
                     Case dateformat.ddMMMyy
-                        formatstring = "CONVERT(DATETIME," + Fieldname + ",isnull(" + seperator + ",'') + isnull(" + seperator + ",'') + 6)"
+                        formatstring = "CONVERT(DATETIME," + Fieldname + ",6)"
 
                     Case dateformat.ddMMMyyyy
-                        formatstring = "CONVERT(DATETIME," + Fieldname + ",isnull(" + seperator + ",'') + isnull(" + seperator + ",'') + 106)"
+                        formatstring = "CONVERT(DATETIME," + Fieldname + ",106)"
 
                 End Select
             Else
                 Select Case dateformat
                     Case dateformat.ddMMyy
-                        formatstring = "" + Fieldname + "" + seperator + ",''))"
+                        formatstring = "Format(" + Fieldname + ",'dd' & " + seperator + " & 'mm' & " + seperator + " & 'yy')"
 
                     Case dateformat.ddMMyyyy
-                        formatstring = "" + Fieldname + "" + seperator + ",''))"
+                        formatstring = "Format(" + Fieldname + ",'dd' & " + seperator + " & 'mm' & " + seperator + " & 'yyyy')"
 
                     Case dateformat.yyMMdd
-                        formatstring = "" + Fieldname + "" + seperator + ",''))"
+                        formatstring = "Format(" + Fieldname + ",'yy' & " + seperator + " & 'mm' & " + seperator + " & 'dd')"
 
                     Case dateformat.yyyyMMdd
-                        formatstring = "" + Fieldname + "" + seperator + ",''))"
+                        formatstring = "Format(" + Fieldname + ",'yyyy' & " + seperator + " & 'mm' & " + seperator + " & 'dd')"
 
                     Case dateformat.ddMMMyy
-                        formatstring = "" + Fieldname + "" + seperator + ",''))"
+                        formatstring = "Format(" + Fieldname + ",'dd' & " + seperator + " & 'mmm' & " + seperator + " & 'yy')"
 
                     Case dateformat.ddMMMyyyy
-                        formatstring = "" + Fieldname + "" + seperator + ",''))"
+                        formatstring = "Format(" + Fieldname + ",'dd' & " + seperator + " & 'mmm' & " + seperator + " & 'yyyy')"
 
                 End Select
             End If
@@ -173,23 +175,24 @@ Public Class ClsFieldParser
             If AppState.AppState2.ValidationCode <> 3 And AppState.AppState2.SessionStatus <> 4 Then
 
 
-                ' A format value not listed leaves formatstring as Nothing, and Nothing is
-                ' returned.
+                ' Style 108 is hh:mi:ss, and the text is cut to the requested parts before it becomes
+                ' a time; seperator is not used here. A format value not listed leaves formatstring
+                ' as Nothing, and Nothing is returned.
                 Select Case timeformat
                     Case timeformat.hhmm
-                        formatstring = "CONVERT(TIME," + Fieldname + ",isnull(" + seperator + ",''))"
+                        formatstring = "CONVERT(TIME,CONVERT(VARCHAR(5)," + Fieldname + ",108))"
 
                     Case timeformat.hhmmss
-                        formatstring = "CONVERT(TIME," + Fieldname + ",isnull(" + seperator + ",'') + isnull(" + seperator + ",'')"
+                        formatstring = "CONVERT(TIME,CONVERT(VARCHAR(8)," + Fieldname + ",108))"
 
                 End Select
             Else
                 Select Case timeformat
                     Case timeformat.hhmm
-                        formatstring = "TIMEVALUE(Format(" + Fieldname + ",isnull(" + seperator + ",''))"
+                        formatstring = "TIMEVALUE(Format(" + Fieldname + ",'hh' & " + seperator + " & 'nn'))"
 
                     Case timeformat.hhmmss
-                        formatstring = "TIMEVALUE(Format(" + Fieldname + ", 'dd'" + seperator + "'yyyy'))"
+                        formatstring = "TIMEVALUE(Format(" + Fieldname + ",'hh' & " + seperator + " & 'nn' & " + seperator + " & 'ss'))"
                 End Select
 
             End If
@@ -203,17 +206,16 @@ Public Class ClsFieldParser
         Dim formatstring As String = ""
 
         Try
-            ' Both branches emit identical text. The number goes in through &, so it uses the
-            ' current culture's format. For example, -1.5 with day and "d" gives
-            ' "dateadd(DAY,-1.5,d)".
+            ' Both branches emit identical text. The number is written with a point whatever the
+            ' culture. For example, -1.5 with day and "d" gives "dateadd(DAY,-1.5,d)".
             If AppState.AppState2.ValidationCode = 3 Or AppState.AppState2.SessionStatus = 4 Then
 
 
-                formatstring = "dateadd(" + ParseDateInterval(dateinterval) + "," & number & "," + value + ")"
+                formatstring = "dateadd(" + ParseDateInterval(dateinterval) + "," & number.ToString(Globalization.CultureInfo.InvariantCulture) & "," + value + ")"
 
             Else
 
-                formatstring = "dateadd(" + ParseDateInterval(dateinterval) + "," & number & "," + value + ")"
+                formatstring = "dateadd(" + ParseDateInterval(dateinterval) + "," & number.ToString(Globalization.CultureInfo.InvariantCulture) & "," + value + ")"
 
             End If
             Return formatstring
@@ -244,8 +246,7 @@ Public Class ClsFieldParser
         End Try
     End Function
     ''' <summary>
-    ''' Only year, month and day map to a keyword. Week, hour, minute and seconds return "", so
-    ''' DbDateAdd and DbDatePart then emit an empty first argument.
+    ''' Each interval maps to its keyword.
     ''' </summary>
     Public Shared Function ParseDateInterval(ByVal dateinterval As DateInterval) As String
         Dim formatstring As String = ""
@@ -258,6 +259,14 @@ Public Class ClsFieldParser
                     formatstring = "MONTH"
                 Case dateinterval.year
                     formatstring = "YEAR"
+                Case dateinterval.week
+                    formatstring = "WEEK"
+                Case dateinterval.hour
+                    formatstring = "HOUR"
+                Case dateinterval.minute
+                    formatstring = "MINUTE"
+                Case dateinterval.seconds
+                    formatstring = "SECOND"
 
 
             End Select
@@ -279,8 +288,8 @@ Public Class ClsFieldParser
                 formatstring = "monthname(" + Fieldname + ")"
 
             Else
-                ' Shortname only reaches this branch. The monthname branch ignores it.
-                formatstring = "datename(month," + Fieldname + ",default," & Shortname & ")"
+                ' Both branches give the full month name; Shortname is not used.
+                formatstring = "datename(month," + Fieldname + ")"
 
             End If
         Catch ex As Exception
@@ -315,12 +324,11 @@ Public Class ClsFieldParser
 
                 End If
             Else
-                ' Here the Boolean is concatenated directly, so the text ends in True or False
-                ' rather than a digit.
+                ' This dialect has no True or False literal, so the condition is written as 1 or 0.
                 If comparisionoperator = ClsFieldParser.ComparisionOperator.Equals Then
-                    formatstring = Fieldname + "= " & Condition
+                    formatstring = Fieldname + "= " & If(Condition, 1, 0)
                 Else
-                    formatstring = Fieldname + "<> " & Condition
+                    formatstring = Fieldname + "<> " & If(Condition, 1, 0)
 
 
                 End If
@@ -335,7 +343,8 @@ Public Class ClsFieldParser
         Dim formatstring As String
         Try
             If AppState.AppState2.ValidationCode = 3 Or AppState.AppState2.SessionStatus = 4 Then
-                formatstring = "CONVERT(VARCHAR(" + Fieldname + "), IIF(ISNULL(" & convertsize & "))"
+                ' CSTR has no length, so convertsize is not used here either.
+                formatstring = "CSTR(" + Fieldname + ")"
 
             Else
                 ' convertsize is not used in this branch; the result is always VARCHAR(MAX).
@@ -367,12 +376,11 @@ Public Class ClsFieldParser
         Dim formatstring As String
         Try
             If AppState.AppState2.ValidationCode = 3 Or AppState.AppState2.SessionStatus = 4 Then
-                formatstring = "CONVERT(NUMERIC( " + Fieldname + "), IIF(ISNULL(" & fldPrecision & "," & fldScale & "))"
+                ' CDBL converts to a Double, which has no precision or scale.
+                formatstring = "CDBL(" + Fieldname + ")"
 
             Else
-                ' Precision and scale are ignored here. SQL Server's plain NUMERIC defaults to
-                ' scale 0, so no fractional digits are kept.
-                formatstring = "CONVERT(NUMERIC," + Fieldname + ")"
+                formatstring = "CONVERT(NUMERIC(" & fldPrecision & "," & fldScale & ")," + Fieldname + ")"
 
             End If
             Return formatstring

@@ -272,7 +272,8 @@ Partial Public Class clsDataStore
             End Sub
 
             ''' <summary>
-            ''' Commits every statement run on this instance since BeginTransaction.
+            ''' Commits every statement run on this instance since BeginTransaction, and clears both
+            ''' fields as RollbackTransaction does.
             ''' </summary>
             Public Sub CommitTransaction()
 
@@ -280,6 +281,8 @@ Partial Public Class clsDataStore
                     ObjTransaction.Commit()
                     ObjTransaction.Dispose()
                     ObjConnection.Dispose()
+                    ObjConnection = Nothing
+                    ObjTransaction = Nothing
                 Catch ex As Exception
                     Throw ex
                 End Try
@@ -602,15 +605,15 @@ Partial Public Class clsDataStore
 
                     objDataAdapter.SelectCommand = objCommand
                     objDataAdapter.Fill(_Return_Datatable)
+                    Return _Return_Datatable
+                Catch ex As Exception
+                    Throw ex
+                Finally
                     If LocalTransaction Then
                         ObjConnection.Close()
                         ObjConnection.Dispose()
                         ObjConnection = Nothing
                     End If
-                    Return _Return_Datatable
-                Catch ex As Exception
-                    Throw ex
-                Finally
                     objDataAdapter.Dispose()
                     objCommand.Dispose()
                     ' Clearing the queue here means parameters never carry over to the next

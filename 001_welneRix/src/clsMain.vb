@@ -87,6 +87,9 @@ Public Class ClsValidation
                         Domain = Str(1)
                         If Domain.Split(".".ToCharArray(), 2).Length = 2 Then
                             blnValidEmailAddress = True
+                        Else
+                            blnValidEmailAddress = False
+                            Exit For
                         End If
                     End If
                 Next
@@ -170,26 +173,24 @@ Class FolderPathEditor
         Select Case Globals.GlobalState.PendingMessage
             Case "H"
 
-                Dim dialog As New FolderBrowserDialog
+                Using dialog As New FolderBrowserDialog
 
-                If Not value Is Nothing Then
                     dialog.ShowDialog()
-                End If
-                If dialog.SelectedPath <> "" Then
-                    Return dialog.SelectedPath
-                End If
+                    If dialog.SelectedPath <> "" Then
+                        Return dialog.SelectedPath
+                    End If
+                End Using
 
             Case "T"
 
-                Dim dialog As New FolderBrowserDialog
+                Using dialog As New FolderBrowserDialog
 
-                If Not value Is Nothing Then
                     dialog.ShowDialog()
-                End If
 
-                If dialog.SelectedPath <> "" Then
-                    Return dialog.SelectedPath
-                End If
+                    If dialog.SelectedPath <> "" Then
+                        Return dialog.SelectedPath
+                    End If
+                End Using
 
         End Select
         Return MyBase.EditValue(context, provider, value)

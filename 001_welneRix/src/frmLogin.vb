@@ -231,7 +231,7 @@ Public Class frmLogin
 
             Proc.StartInfo = si
 
-            System.Diagnostics.Process.Start(si)
+            System.Diagnostics.Process.Start(si)?.Dispose()
             Proc.Dispose()
             si = Nothing
         Catch ex As Exception

@@ -18,7 +18,8 @@ Public Class frmMain
 
     ''' <summary>
     ''' Environment.Exit ends the whole process at once. Closing this window therefore ends every
-    ''' form it hosts and any form shown beside it, without their closing events.
+    ''' form it hosts and any form shown beside it, without their closing events. Switching the
+    ''' user closes it without this handler.
     ''' </summary>
     Private Sub frmMain_Close(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Try
@@ -197,7 +198,7 @@ Public Class frmMain
             Help.WindowStyle = ProcessWindowStyle.Maximized
             procStart.StartInfo = Help
 
-            Process.Start(Help)
+            Process.Start(Help)?.Dispose()
             procStart.Dispose()
 
 
@@ -290,9 +291,9 @@ Public Class frmMain
                 System.IO.File.Copy(c_DummyPath & "\ISIM_Mdi.mdb", Paths.AppPaths.AppDirectory & "BB_DAT.mdb", True)
                 ' If the Files folder does not exist, Delete throws. The Catch then shows the
                 ' message after the database file has been overwritten, and the remaining steps do
-                ' not run.
+                ' not run. Files then takes the files of the archive.
                 System.IO.Directory.Delete(Paths.AppPaths.AppDirectory & "Files", True)
-                System.IO.Directory.CreateDirectory(Paths.AppPaths.AppDirectory & "Files")
+                My.Computer.FileSystem.CopyDirectory(c_DummyPath, Paths.AppPaths.AppDirectory & "Files")
                 System.IO.Directory.Delete(c_DummyPath, True)
 
 
@@ -593,10 +594,12 @@ Public Class frmMain
 
         Try
 
-            ' The login form is opened, prepared and shown before this window closes.
+            ' The login form is opened, prepared and shown before this window closes. This close
+            ' does not end the process, so the login form stays.
             StartupHelpers.OpenMainForm(StartupHelpers.MainFormKind.Login)
             StartupHelpers.PrepareLogin()
             StartupHelpers.ActiveForm.Show()
+            RemoveHandler Me.FormClosed, AddressOf frmMain_Close
             Me.Close()
 
         Catch eRR As Exception

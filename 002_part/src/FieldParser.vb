@@ -103,8 +103,9 @@ Public Class FieldParser
 
                 ret = "iif(isnull(" & Fieldname & ")," & TrueCond & "," & Fieldname & ")"
             ElseIf mdbtype = edbtype.Sql Then
-                TrueCond = If(TrueCond, 1, 0)
-                ret = "isnull(" & Fieldname & "," & TrueCond & ")"
+                ' SQL Server has no Boolean literal, so the fallback is written as 1 or 0.
+                Dim TrueValue As Integer = If(TrueCond, 1, 0)
+                ret = "isnull(" & Fieldname & "," & TrueValue & ")"
             End If
             Return ret
         Catch ex As Exception
@@ -134,21 +135,21 @@ Public Class FieldParser
                         ret = "format(" + Fieldname + ",""dd" + seperator + "MMM" + seperator + "yyyy"")"
                 End Select
             ElseIf mdbtype = edbtype.Sql Then
-                ' For SQL Server the layout is chosen by the convert style number, and the result
-                ' is cut to nvarchar(10).
+                ' For SQL Server the layout, separator included, is chosen by the convert style
+                ' number, so seperator is not used, and the result is cut to the layout's length.
                 Select Case dateformat
                     Case edateformat.ddMMyy
-                        ret = "convert(nvarchar(10)," & Fieldname & ",105" & seperator & ")"
+                        ret = "convert(nvarchar(10)," & Fieldname & ",3)"
                     Case edateformat.ddMMyyyy
-                        ret = "convert(nvarchar(10)," & Fieldname & ",103" & seperator & ")"
+                        ret = "convert(nvarchar(10)," & Fieldname & ",103)"
                     Case edateformat.yyMMdd
-                        ret = "convert(nvarchar(10)," & Fieldname & ",12" & seperator & ")"
+                        ret = "convert(nvarchar(10)," & Fieldname & ",12)"
                     Case edateformat.yyyyMMdd
-                        ret = "convert(nvarchar(10)," & Fieldname & ",111" & seperator & ")"
+                        ret = "convert(nvarchar(10)," & Fieldname & ",111)"
                     Case edateformat.ddMMMyy
-                        ret = "convert(nvarchar(10)," & Fieldname & ",6" & seperator & ")"
+                        ret = "convert(nvarchar(10)," & Fieldname & ",6)"
                     Case edateformat.ddMMMyyyy
-                        ret = "convert(nvarchar(10)," & Fieldname & ",106" & seperator & ")"
+                        ret = "convert(nvarchar(11)," & Fieldname & ",106)"
                 End Select
             End If
 
@@ -180,19 +181,20 @@ Public Class FieldParser
                         ret = "format(#" + Value + "#,""dd" + seperator + "MMM" + seperator + "yyyy"")"
                 End Select
             ElseIf mdbtype = edbtype.Sql Then
+                ' The text is made a datetime first, as a style formats only a date.
                 Select Case dateformat
                     Case edateformat.ddMMyy
-                        ret = "convert(nvarchar(10),'" + Value + "',105" + seperator + ")"
+                        ret = "convert(nvarchar(10),convert(datetime,'" + Value + "'),3)"
                     Case edateformat.ddMMyyyy
-                        ret = "convert(nvarchar(10),'" + Value + "',103" + seperator + ")"
+                        ret = "convert(nvarchar(10),convert(datetime,'" + Value + "'),103)"
                     Case edateformat.yyMMdd
-                        ret = "convert(nvarchar(10),'" + Value + "',12" + seperator + ")"
+                        ret = "convert(nvarchar(10),convert(datetime,'" + Value + "'),12)"
                     Case edateformat.yyyyMMdd
-                        ret = "convert(nvarchar(10),'" + Value + "',111" + seperator + ")"
+                        ret = "convert(nvarchar(10),convert(datetime,'" + Value + "'),111)"
                     Case edateformat.ddMMMyy
-                        ret = "convert(nvarchar(10),'" + Value + "',6" + seperator + ")"
+                        ret = "convert(nvarchar(10),convert(datetime,'" + Value + "'),6)"
                     Case edateformat.ddMMMyyyy
-                        ret = "convert(nvarchar(10),'" + Value + "',106" + seperator + ")"
+                        ret = "convert(nvarchar(11),convert(datetime,'" + Value + "'),106)"
                 End Select
             End If
 
@@ -214,10 +216,11 @@ Public Class FieldParser
                 End Select
             ElseIf mdbtype = edbtype.Sql Then
                 Select Case timeformat
+                    ' Style 8 is hh:mi:ss; five characters keep hh:mi.
                     Case eTimeFormat.hhmm
-                        ret = "convert(nvarchar(10)," & Fieldname & ",8" & seperator & ")"
+                        ret = "convert(nvarchar(5)," & Fieldname & ",8)"
                     Case eTimeFormat.hhmmss
-                        ret = "convert(nvarchar(10)," & Fieldname & ",8" & seperator & ")"
+                        ret = "convert(nvarchar(10)," & Fieldname & ",8)"
                 End Select
             End If
 
@@ -228,14 +231,18 @@ Public Class FieldParser
     End Function
 
 
+    ' The framework's DateInterval values in order, each as the eDateInterval that names it, or 0
+    ' where eDateInterval has none.
+    Private Shared ReadOnly IntervalOf() As eDateInterval = {eDateInterval.year, 0, eDateInterval.month, 0, eDateInterval.day, eDateInterval.week, 0, eDateInterval.hour, eDateInterval.minute, eDateInterval.seconds}
+
     Public Function DbDateAdd(ByVal dateinterval As DateInterval, ByVal number As Double, ByVal value As String) As String
         Dim ret As String = ""
         Try
 
             If Not mdbtype = edbtype.Access Then
-                Return "dateadd(" & ParseDateInterval(dateinterval) & "," & number & "," & value & ")"
+                Return "dateadd(" & ParseDateInterval(IntervalOf(dateinterval)) & "," & number.ToString(Globalization.CultureInfo.InvariantCulture) & "," & value & ")"
             Else
-                Return "dateadd(""" & ParseDateInterval(dateinterval) & """," & number & "," & value & ")"
+                Return "dateadd(""" & ParseDateInterval(IntervalOf(dateinterval)) & """," & number.ToString(Globalization.CultureInfo.InvariantCulture) & "," & value & ")"
             End If
 
         Catch ex As Exception
@@ -250,9 +257,9 @@ Public Class FieldParser
                 ' Access datepart takes the interval as a quoted string, while SQL Server takes it
                 ' as a bare keyword. For example, year gives datepart("yyyy",OrderDate) here and
                 ' datepart(yyyy,OrderDate) for SQL.
-                ret = "datepart(""" & ParseDateInterval(dateinterval) & """," & value & ")"
+                ret = "datepart(""" & ParseDateInterval(IntervalOf(dateinterval)) & """," & value & ")"
             ElseIf mdbtype = edbtype.Sql Then
-                ret = "datepart(" & ParseDateInterval(dateinterval) & "," & value & ")"
+                ret = "datepart(" & ParseDateInterval(IntervalOf(dateinterval)) & "," & value & ")"
             End If
             Return ret
         Catch ex As Exception

@@ -133,6 +133,9 @@ Partial Public Class clsDataStore
             DbConnection.Open()
             Transaction = DbConnection.BeginTransaction
         Catch ex As Exception
+            ' A connection that did not open is not kept, so later calls open their own.
+            If Not IsNothing(DbConnection) Then DbConnection.Dispose()
+            DbConnection = Nothing
             Throw ex
         End Try
     End Sub
@@ -144,6 +147,9 @@ Partial Public Class clsDataStore
 
             Transaction.Dispose()
             DbConnection.Dispose()
+
+            DbConnection = Nothing
+            Transaction = Nothing
 
         Catch ex As Exception
             Throw ex
@@ -175,10 +181,13 @@ Partial Public Class clsDataStore
             DbConnection.Open()
 
             ' ConnectionState.Closed is 0, so any other state counts as connected. Any exception,
-            ' including a bad connection string, returns False.
+            ' including a bad connection string, returns False. The test connection is not kept.
             Return DbConnection.State <> 0
         Catch ex As Exception
             Return False
+        Finally
+            If Not IsNothing(DbConnection) Then DbConnection.Dispose()
+            DbConnection = Nothing
         End Try
     End Function
 
@@ -537,17 +546,17 @@ Partial Public Class clsDataStore
 
             DbAdapter.Fill(DTab)
 
-            ' The temporary connection is closed here before the table is returned.
+            Return DTab
+        Catch ex As Exception
+            Throw ex
+        Finally
+
+            ' The temporary connection is closed whether the call succeeds or fails.
             If newConnection Then
                 DbConnection.Close()
                 DbConnection.Dispose()
                 DbConnection = Nothing
             End If
-
-            Return DTab
-        Catch ex As Exception
-            Throw ex
-        Finally
 
             DbAdapter.Dispose()
             DbCommand.Dispose()

@@ -99,10 +99,10 @@ Module AppState2
 
             If b Then
                 'add a number
-                builder.Append(random.Next(0, 9))
+                builder.Append(random.Next(0, 10))
             Else
                 'add a letter
-                builder.Append(Chr(random.Next(65, 90)))
+                builder.Append(Chr(random.Next(65, 91)))
             End If
         Next
 

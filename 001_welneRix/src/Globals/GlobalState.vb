@@ -21,8 +21,19 @@ Module GlobalState
     Public Const gMM_COPYRIGHT As String = "Copyright (c) welneRix. All rights reserved."
     Public Const ksUSER As String = "user"
     Public Const ksPASSWORD As String = "user"
-    Public Const ksADMN_USER As String = "admin"
-    Public Const ksADMN_PASSWORD As String = "admin"
+    ''' <summary>
+    ''' The administrator's login, kept in the program's settings (App.config).
+    ''' </summary>
+    Public ReadOnly Property ksADMN_USER As String
+        Get
+            Return welneRix.Properties.Settings.Default.AdminUser
+        End Get
+    End Property
+    Public ReadOnly Property ksADMN_PASSWORD As String
+        Get
+            Return welneRix.Properties.Settings.Default.AdminPassword
+        End Get
+    End Property
     Public Const ksNOTReady As String = "Not Registered"
     Public Const ksReady As String = "Registered"
     ''' <summary>

@@ -11,6 +11,20 @@ Namespace Properties
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("admin")>  _
+        Public ReadOnly Property AdminUser() As String
+            Get
+                Return CType(Me("AdminUser"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("admin")>  _
+        Public ReadOnly Property AdminPassword() As String
+            Get
+                Return CType(Me("AdminPassword"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 End Namespace

@@ -160,7 +160,7 @@ Module StartupHelpers
                 Case MainFormKind.Normal
                     ActiveForm = frmMain
                 Case MainFormKind.Login
-                    ActiveForm = frmMain
+                    ActiveForm = frmLogin
             End Select
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, ResourceKeyLookup.GetString(48))
@@ -381,7 +381,7 @@ Module StartupHelpers
             ' The started program may ignore the maximized request.
             startInfo.WindowStyle = ProcessWindowStyle.Maximized
             proc.StartInfo = startInfo
-            Process.Start(startInfo)
+            Process.Start(startInfo)?.Dispose()
             proc.Dispose()
             startInfo = Nothing
         Catch ex As Exception

@@ -24,9 +24,10 @@ Public Class Ziller
             Dim sb As New StringBuilder()
 
             Dim files = Directory.GetFiles(Application.StartupPath, "music.txt")
+            ' The new track goes first, whether or not the file is there yet.
+            sb.AppendLine(text)
             For Each dosya In files
                 Using reader As New StreamReader(dosya)
-                    sb.AppendLine(text)
                     sb.Append(reader.ReadToEnd())
                     sb.AppendLine()
                     sb.AppendLine()
@@ -80,24 +81,25 @@ Public Class Ziller
             Dim birlestir2 As String = Nothing
 
             Dim satirlar As New List(Of String)(File.ReadAllLines("music.txt"))
-            Dim reader As New StreamReader("music.txt")
-            sonrakisatir = reader.ReadLine
-
-            For i As Integer = 0 To satirlar.Count - 1
-                birlestir1 = text.Split(";"c)(0)
-                birlestir2 = sonrakisatir.Split(";"c)(0)
-
-                ' Tracks match on the first field alone. The first match is removed, and no match
-                ' still returns True.
-                If (birlestir1 = birlestir2) Then
-                    reader.Dispose()
-                    reader.Close()
-                    satirlar.RemoveAt(i)
-                    File.WriteAllLines("music.txt", satirlar.ToArray())
-                    Exit Function
-                End If
+            Using reader As New StreamReader("music.txt")
                 sonrakisatir = reader.ReadLine
-            Next
+
+                For i As Integer = 0 To satirlar.Count - 1
+                    birlestir1 = text.Split(";"c)(0)
+                    birlestir2 = sonrakisatir.Split(";"c)(0)
+
+                    ' Tracks match on the first field alone. The first match is removed, and no match
+                    ' still returns True.
+                    If (birlestir1 = birlestir2) Then
+                        reader.Dispose()
+                        reader.Close()
+                        satirlar.RemoveAt(i)
+                        File.WriteAllLines("music.txt", satirlar.ToArray())
+                        Exit Function
+                    End If
+                    sonrakisatir = reader.ReadLine
+                Next
+            End Using
         Catch ex As Exception
             Musicsil = False
         End Try
@@ -111,7 +113,7 @@ Public Class Ziller
             ' Convert.ToUInt32 throws on signs, letters and blanks, so those inputs end up
             ' returning False.
             Dim second As Integer = Convert.ToUInt32(Right(hourt, 2)) 'Seconds
-            If Hour > 24 Or minute > 60 Or second > 60 Then
+            If Hour > 23 Or minute > 59 Or second > 59 Then
                 hour_kontrol = False
                 Exit Function
             Else
@@ -125,17 +127,19 @@ Public Class Ziller
         data.Clear()
         ' The query text runs exactly as given. This method has no Try, so connection and query
         ' errors reach the caller.
-        Dim VeriKaynagi As New OleDbConnection("provider=Microsoft.ACE.OLEDB.16.0; Data Source=" & Application.StartupPath & "\" & veritabaniAdi & ".accdb") ' Veritabanımızın Bağlantı yeri kısmı
-        VeriKaynagi.Open()
-        Dim DataAdap As New OleDbDataAdapter   ' Veri Adaptörümüzü Tanıtıyoruz.
-        Dim Komut As New OleDbCommand
-        Dim Sorgu As String
-        Sorgu = text
-        Komut = New OleDbCommand(Sorgu, VeriKaynagi)
-        DataAdap.SelectCommand = Komut
-        Komut.Connection = VeriKaynagi
-        DataAdap.Fill(data)
-        VeriKaynagi.Close()
+        ' The connection is closed when the query fails too.
+        Using VeriKaynagi As New OleDbConnection("provider=Microsoft.ACE.OLEDB.16.0; Data Source=" & Application.StartupPath & "\" & veritabaniAdi & ".accdb") ' Veritabanımızın Bağlantı yeri kısmı
+            VeriKaynagi.Open()
+            Dim DataAdap As New OleDbDataAdapter   ' Veri Adaptörümüzü Tanıtıyoruz.
+            Dim Komut As New OleDbCommand
+            Dim Sorgu As String
+            Sorgu = text
+            Komut = New OleDbCommand(Sorgu, VeriKaynagi)
+            DataAdap.SelectCommand = Komut
+            Komut.Connection = VeriKaynagi
+            DataAdap.Fill(data)
+            VeriKaynagi.Close()
+        End Using
     End Sub
 
     Public Sub verial2(text As String, data As DataTable)
@@ -179,14 +183,15 @@ Public Class Ziller
     Public Function veriisle(ByVal text As String) As Boolean
         Try
 
-            Dim VeriKaynagi As New OleDbConnection("provider=Microsoft.ACE.OLEDB.16.0; Data Source=" & Application.StartupPath & "\" & veritabaniAdi & ".accdb") ' Veritabanımızın Bağlantı yeri kısmı
-            VeriKaynagi.Open()
-            Dim Komut As OleDbCommand
-            Dim Sorgu As String
-            Sorgu = text
-            Komut = New OleDbCommand(Sorgu, VeriKaynagi)
-            Komut.ExecuteNonQuery()
-            VeriKaynagi.Close()
+            Using VeriKaynagi As New OleDbConnection("provider=Microsoft.ACE.OLEDB.16.0; Data Source=" & Application.StartupPath & "\" & veritabaniAdi & ".accdb") ' Veritabanımızın Bağlantı yeri kısmı
+                VeriKaynagi.Open()
+                Dim Komut As OleDbCommand
+                Dim Sorgu As String
+                Sorgu = text
+                Komut = New OleDbCommand(Sorgu, VeriKaynagi)
+                Komut.ExecuteNonQuery()
+                VeriKaynagi.Close()
+            End Using
 
             Veriisle = True
         Catch ex As Exception
@@ -204,11 +209,11 @@ Public Class Ziller
             ' KaydetDuzen is compared as the string "False". That value adds a new record, and any
             ' other value updates an existing one.
             If KaydetDuzen = "False" Then
+                ' New records go to the top of the file, followed by the earlier content and two
+                ' blank lines; the first record makes the file.
+                sb.AppendLine(text)
                 For Each dosya In files
                     Using reader As New StreamReader(dosya)
-                        ' New records go to the top of the file, followed by the earlier content
-                        ' and two blank lines.
-                        sb.AppendLine(text)
                         sb.Append(reader.ReadToEnd())
                         sb.AppendLine()
                         sb.AppendLine()
@@ -226,40 +231,41 @@ Public Class Ziller
             Dim birlestir2 As String
             Dim birlestir3 As String
             Dim birlestir4 As String
-            Dim reader2 As New StreamReader("kayit.txt")
-            sonrakisatir = Nothing
-            birlestir1 = Nothing
-            birlestir2 = Nothing
-            birlestir3 = Nothing
-            birlestir4 = Nothing
+            Using reader2 As New StreamReader("kayit.txt")
+                sonrakisatir = Nothing
+                birlestir1 = Nothing
+                birlestir2 = Nothing
+                birlestir3 = Nothing
+                birlestir4 = Nothing
 
-            Dim list2 As New List(Of String)(File.ReadAllLines("kayit.txt"))
-            sonrakisatir = reader2.ReadLine
-
-            ' The reader and the list walk the same file, so sonrakisatir is always line i of
-            ' satirlar.
-            For i As Integer = 0 To list2.Count - 1
-                Dim veri1 = text.Split(";"c)
-                birlestir1 = veri1(0)
-                birlestir2 = veri1(1)
-
-                Dim por1 = sonrakisatir.Split(";"c)
-                birlestir3 = por1(0)
-                birlestir4 = por1(1)
-
-                ' A record's key is its first two fields. The first line whose key matches the new
-                ' text is replaced in place, and the other lines keep their order.
-                If (birlestir1 = birlestir3 And birlestir2 = birlestir4) Then
-                    reader2.Dispose()
-                    reader2.Close()
-                    list2.RemoveAt(i)
-                    list2.Insert(i, text)
-                    File.WriteAllLines("kayit.txt", list2.ToArray())
-                    Exit Function
-                End If
-
+                Dim list2 As New List(Of String)(File.ReadAllLines("kayit.txt"))
                 sonrakisatir = reader2.ReadLine
-            Next
+
+                ' The reader and the list walk the same file, so sonrakisatir is always line i of
+                ' satirlar.
+                For i As Integer = 0 To list2.Count - 1
+                    Dim veri1 = text.Split(";"c)
+                    birlestir1 = veri1(0)
+                    birlestir2 = veri1(1)
+
+                    Dim por1 = sonrakisatir.Split(";"c)
+                    birlestir3 = por1(0)
+                    birlestir4 = por1(1)
+
+                    ' A record's key is its first two fields. The first line whose key matches the new
+                    ' text is replaced in place, and the other lines keep their order.
+                    If (birlestir1 = birlestir3 And birlestir2 = birlestir4) Then
+                        reader2.Dispose()
+                        reader2.Close()
+                        list2.RemoveAt(i)
+                        list2.Insert(i, text)
+                        File.WriteAllLines("kayit.txt", list2.ToArray())
+                        Exit Function
+                    End If
+
+                    sonrakisatir = reader2.ReadLine
+                Next
+            End Using
 
         Catch ex As Exception
             Veriisle2 = False
@@ -295,30 +301,31 @@ Public Class Ziller
             Dim birlestir2 As String = Nothing
 
             Dim satirlar As New List(Of String)(File.ReadAllLines("kayit.txt"))
-            Dim reader As New StreamReader("kayit.txt")
-            sonrakisatir = reader.ReadLine
-
-            For i As Integer = 0 To satirlar.Count - 1
-                Dim veri1 = text.Split(";"c)
-                birlestir1 = (veri1(0) + ";" + veri1(1))
-
-                Dim por1 = sonrakisatir.Split(";"c)
-                birlestir2 = por1(0) + ";" + por1(1)
-
-                ' Only the first line with a matching key is removed. If nothing matches, the file
-                ' is left as it was and the function still returns True.
-                If (birlestir1 = birlestir2) Then
-                    reader.Dispose()
-                    reader.Close()
-                    satirlar.RemoveAt(i)
-                    File.WriteAllLines("kayit.txt", satirlar.ToArray())
-                    Exit Function
-                Else
-
-                End If
-
+            Using reader As New StreamReader("kayit.txt")
                 sonrakisatir = reader.ReadLine
-            Next
+
+                For i As Integer = 0 To satirlar.Count - 1
+                    Dim veri1 = text.Split(";"c)
+                    birlestir1 = (veri1(0) + ";" + veri1(1))
+
+                    Dim por1 = sonrakisatir.Split(";"c)
+                    birlestir2 = por1(0) + ";" + por1(1)
+
+                    ' Only the first line with a matching key is removed. If nothing matches, the file
+                    ' is left as it was and the function still returns True.
+                    If (birlestir1 = birlestir2) Then
+                        reader.Dispose()
+                        reader.Close()
+                        satirlar.RemoveAt(i)
+                        File.WriteAllLines("kayit.txt", satirlar.ToArray())
+                        Exit Function
+                    Else
+
+                    End If
+
+                    sonrakisatir = reader.ReadLine
+                Next
+            End Using
         Catch ex As Exception
             Verisil = False
         End Try
