@@ -33,7 +33,7 @@ Public Class LoginTests
             Dim login As frmLogin = OpenLogin(ksUSER, ksPASSWORD)
             Ui.Click(login, "btnLogin")
             Assert.True(dialogs.Saw(sMM_NTU_UPDATE))
-            Assert.Equal(ksUSER, GlobalState.CachedText)
+            Assert.Equal(ksUSER, GlobalState.LoggedInUserName)
             Assert.Equal(1L, GlobalState.StartTicks)
             login.Close()
 

@@ -62,12 +62,12 @@ Public Class ScreensTests
         Dim editor As New PathEditors.FolderPathEditor()
         Using dialogs As New Dialogs()
             dialogs.ChosenPath = folder
-            GlobalState.PendingMessage = "H"
+            GlobalState.FolderEditorMode = "H"
             Assert.Equal(folder, editor.EditValue(Nothing, Nothing, "old"))
-            GlobalState.PendingMessage = "T"
+            GlobalState.FolderEditorMode = "T"
             Assert.Equal(folder, editor.EditValue(Nothing, Nothing, "old"))
             Assert.Equal(folder, editor.EditValue(Nothing, Nothing, Nothing))
-            GlobalState.PendingMessage = ""
+            GlobalState.FolderEditorMode = ""
             Assert.Equal("old", editor.EditValue(Nothing, Nothing, "old"))
         End Using
     End Sub

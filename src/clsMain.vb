@@ -170,7 +170,7 @@ Class FolderPathEditor
     End Function
 
     Public Overloads Overrides Function EditValue(ByVal context As ComponentModel.ITypeDescriptorContext, ByVal provider As IServiceProvider, ByVal value As Object) As Object
-        Select Case Globals.GlobalState.PendingMessage
+        Select Case Globals.GlobalState.FolderEditorMode
             Case "H"
 
                 Using dialog As New FolderBrowserDialog

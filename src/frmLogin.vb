@@ -124,7 +124,7 @@ Public Class frmLogin
             '********************************************************************
             ' setup about info
             '********************************************************************
-            StartupHelpers._reportFooter = gMM_IPCODE & Chr(10) & _
+            StartupHelpers.AboutText = gMM_IPCODE & Chr(10) & _
                                 StartupHelpers.GetLicenseKey() & " " & sMM_CODE & Chr(10) & _
                                 StartupHelpers.GetRegisteredUser() & Chr(10) & _
                                 Chr(10) & _
@@ -297,7 +297,7 @@ Public Class frmLogin
 
     Private Sub PerformLogin()
         Try
-            AppState2.ActiveConnectionString = txtUserName.Text
+            AppState2.LoginUserName = txtUserName.Text
 
             If LoginAttempt < 3 Then  'This can be changed in future to request in the database
                 'Here The Validation Starts For The Login Form
@@ -342,7 +342,7 @@ Public Class frmLogin
                 If dt.Rows.Count > 0 Then
                     AppState2.ElapsedTicks = CLng(dt.Rows(0).Item("MaxUsers"))
                     GlobalState.StartTicks = CLng(dt.Rows(0).Item("MaxUsers"))
-                    GlobalState.CachedText = dt.Rows(0).Item("Username")
+                    GlobalState.LoggedInUserName = dt.Rows(0).Item("Username")
                     sNtuLogin = IIf(IsDBNull(dt.Rows(0).Item("NTUser")), "", dt.Rows(0).Item("NTUser"))
                 Else
                     AppState2.ElapsedTicks = 0

@@ -214,7 +214,7 @@ Public Class frmMain
     ''' </summary>
     ''' <returns>Selected Path or Empty if nothing was selected</returns>
     ''' <remarks></remarks>
-    Private Function BrowseForFileName() As String
+    Private Function BrowseForFolder() As String
         ' When the dialog is cancelled, SelectedPath keeps its initial empty value, which callers
         ' test for.
         Dim fd As FolderBrowserDialog = New FolderBrowserDialog
@@ -342,7 +342,7 @@ Public Class frmMain
                 Exit Function
             Else
                 If MessageBox.Show("Backup Path not found, try to find it?", "Backup Database?", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
-                    strCurrentDirectory = BrowseForFileName()
+                    strCurrentDirectory = BrowseForFolder()
 
                     If strCurrentDirectory = "" Then
                         MsgBox("Backup will not occur at this time. Please select a path to backup the database.", MsgBoxStyle.Exclamation, "Select a Folder")

@@ -19,7 +19,7 @@ Module AppState2
     Public ReportFooter As String
     Public ElapsedTicks As Long = 0
 
-    Public Property ActiveConnectionString As String
+    Public Property LoginUserName As String
 
     ''' <summary>
     ''' Row IDs of the settings tables; General keeps the backup path at ID 3.

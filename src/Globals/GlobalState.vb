@@ -9,11 +9,11 @@ Module GlobalState
     Public ControlPanelRef As frmControlPanel
     Public RegisterRef As frmRegister
     Public StartTicks As Long
-    Public CachedText As String
+    Public LoggedInUserName As String
     ''' <summary>
     ''' "H" or "T" makes FolderPathEditor open a folder dialog.
     ''' </summary>
-    Public PendingMessage As String
+    Public FolderEditorMode As String
 
     Public Const gERR_CAP As String = "welneRix"
     Public Const gEMAIL As String = "support@welnerix.example"

@@ -29,7 +29,7 @@ Module StartupHelpers
     Private m_BackupPath As String
     Private m_Currency As String
     Private m_ReportTitle As String
-    Public _reportFooter As String
+    Public AboutText As String
     Public _reportHeader As String
 
     Public Enum MainFormKind
