@@ -180,9 +180,9 @@ Partial Public Class clsDataStore
             DbConnection.ConnectionString = GetConnectionString()
             DbConnection.Open()
 
-            ' ConnectionState.Closed is 0, so any other state counts as connected. Any exception,
+            ' Any state other than Closed counts as connected. Any exception,
             ' including a bad connection string, returns False. The test connection is not kept.
-            Return DbConnection.State <> 0
+            Return DbConnection.State <> ConnectionState.Closed
         Catch ex As Exception
             Return False
         Finally

@@ -124,10 +124,10 @@ Public Class frmLogin
             '********************************************************************
             ' setup about info
             '********************************************************************
-            StartupHelpers.AboutText = gMM_IPCODE & Chr(10) & _
-                                StartupHelpers.GetLicenseKey() & " " & sMM_CODE & Chr(10) & _
-                                StartupHelpers.GetRegisteredUser() & Chr(10) & _
-                                Chr(10) & _
+            StartupHelpers.AboutText = gMM_IPCODE & vbLf & _
+                                StartupHelpers.GetLicenseKey() & " " & sMM_CODE & vbLf & _
+                                StartupHelpers.GetRegisteredUser() & vbLf & _
+                                vbLf & _
                                 gMM_COPYRIGHT
 
 

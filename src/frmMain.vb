@@ -356,7 +356,7 @@ Public Class frmMain
                     clsDataStore.Access.UpdateStatement(strQuery)
                     ' Single quotes are doubled so a folder name containing an apostrophe stays
                     ' inside the SQL literal.
-                    strQuery = "UPDATE [General] SET [General]. [BackupPath]= '" & strCurrentDirectory.Replace("'", "''") & "' WHERE [General].[ID] = " & 3
+                    strQuery = "UPDATE [General] SET [General]. [BackupPath]= '" & strCurrentDirectory.Replace("'", "''") & "' WHERE [General].[ID] = " & AppState.AppState2.RecordKind.Backup
                     clsDataStore.Access.UpdateStatement(strQuery)
 
                     StartupHelpers.SetBackupPath(strCurrentDirectory)

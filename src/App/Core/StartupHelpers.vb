@@ -391,9 +391,9 @@ Module StartupHelpers
 
     Public Sub LoadBackupPathFromDb()
         Try
-            ' The number 3 is appended to the query text, so it selects by that value. A DBNull
+            ' The backup row's ID is appended to the query text, so it selects that row. A DBNull
             ' result becomes an empty path.
-            Dim query As String = ResourceKeyLookup.GetString(680) & ClsFieldParser.FieldIsNull(ResourceKeyLookup.GetString(698), "") & ResourceKeyLookup.GetString(718) & 3
+            Dim query As String = ResourceKeyLookup.GetString(680) & ClsFieldParser.FieldIsNull(ResourceKeyLookup.GetString(698), "") & ResourceKeyLookup.GetString(718) & AppState.AppState2.RecordKind.Backup
             Dim result As Object = clsDataStore.Access.GetSingleValue(query)
             SetBackupPath(CStr(IIf(IsDBNull(result), "", result)))
         Catch ex As Exception
