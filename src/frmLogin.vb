@@ -169,7 +169,6 @@ Public Class frmLogin
     End Sub
 
     Function wf_Isvalid() As Boolean
-        Dim sMessage As String = ""
         wf_Isvalid = False
         Try
             wf_Isvalid = True
@@ -201,8 +200,6 @@ Public Class frmLogin
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, gERR_CAP)
-        Finally
-            sMessage = Nothing
         End Try
     End Function
 
@@ -221,7 +218,6 @@ Public Class frmLogin
     Private Sub startprocess(ByVal strProcess As String)
         Try
 
-            Dim Proc As New Diagnostics.Process
             Dim si As New ProcessStartInfo
 
             si.FileName = strProcess
@@ -229,11 +225,7 @@ Public Class frmLogin
             si.UseShellExecute = True
             si.WindowStyle = ProcessWindowStyle.Maximized
 
-            Proc.StartInfo = si
-
             System.Diagnostics.Process.Start(si)?.Dispose()
-            Proc.Dispose()
-            si = Nothing
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, gERR_CAP)
         End Try
@@ -360,9 +352,6 @@ Public Class frmLogin
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, gERR_CAP)
         Finally
-            Dim Username As String = Nothing
-            Dim str As String = Nothing
-            Dim NTUsername As String = Nothing
             dt = Nothing
         End Try
     End Sub

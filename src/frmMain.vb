@@ -183,9 +183,6 @@ Public Class frmMain
 
         Try
 
-            Dim procStart As New Process
-
-
             Dim Help As New ProcessStartInfo
 
 
@@ -196,13 +193,8 @@ Public Class frmMain
 
 
             Help.WindowStyle = ProcessWindowStyle.Maximized
-            procStart.StartInfo = Help
 
             Process.Start(Help)?.Dispose()
-            procStart.Dispose()
-
-
-            Help = Nothing
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Software Access")
@@ -704,12 +696,11 @@ Public Class frmMain
         Protected Overrides Sub OnRenderMenuItemBackground(ByVal e As ToolStripItemRenderEventArgs)
             Dim menuRectangle As Rectangle = New Rectangle(Point.Empty, e.Item.Size)
 
-            Dim itemBackground As Color = New Color
             'Change Red, Green, Blue Color begin
-            itemBackground = Color.FromArgb(0, 147, 243)
+            Dim itemBackground As Color = Color.FromArgb(0, 147, 243)
             ' Color.Empty has zero alpha, so unselected items draw nothing and the strip
             ' background shows through.
-            Dim itemBgColor As Color = IIf(e.Item.Selected, itemBackground, Color.Empty)
+            Dim itemBgColor As Color = If(e.Item.Selected, itemBackground, Color.Empty)
             Using itemBgBrush As SolidBrush = New SolidBrush(itemBgColor)
                 e.Graphics.FillRectangle(itemBgBrush, menuRectangle)
             End Using

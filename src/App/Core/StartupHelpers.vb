@@ -374,16 +374,12 @@ Module StartupHelpers
         ' Does nothing unless flag 8 is set.
         If Not (ResourceKeyLookup.IsFlagSet(8)) Then Exit Sub
         Try
-            Dim proc As New Process()
             Dim startInfo As New ProcessStartInfo()
             startInfo.FileName = Where
             startInfo.UseShellExecute = True
             ' The started program may ignore the maximized request.
             startInfo.WindowStyle = ProcessWindowStyle.Maximized
-            proc.StartInfo = startInfo
             Process.Start(startInfo)?.Dispose()
-            proc.Dispose()
-            startInfo = Nothing
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, ResourceKeyLookup.GetString(48))
         End Try

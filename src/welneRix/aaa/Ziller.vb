@@ -131,12 +131,8 @@ Public Class Ziller
         Using VeriKaynagi As New OleDbConnection("provider=Microsoft.ACE.OLEDB.16.0; Data Source=" & Application.StartupPath & "\" & veritabaniAdi & ".accdb") ' Veritabanımızın Bağlantı yeri kısmı
             VeriKaynagi.Open()
             Dim DataAdap As New OleDbDataAdapter   ' Veri Adaptörümüzü Tanıtıyoruz.
-            Dim Komut As New OleDbCommand
-            Dim Sorgu As String
-            Sorgu = text
-            Komut = New OleDbCommand(Sorgu, VeriKaynagi)
+            Dim Komut As New OleDbCommand(text, VeriKaynagi)
             DataAdap.SelectCommand = Komut
-            Komut.Connection = VeriKaynagi
             DataAdap.Fill(data)
             VeriKaynagi.Close()
         End Using
@@ -185,10 +181,7 @@ Public Class Ziller
 
             Using VeriKaynagi As New OleDbConnection("provider=Microsoft.ACE.OLEDB.16.0; Data Source=" & Application.StartupPath & "\" & veritabaniAdi & ".accdb") ' Veritabanımızın Bağlantı yeri kısmı
                 VeriKaynagi.Open()
-                Dim Komut As OleDbCommand
-                Dim Sorgu As String
-                Sorgu = text
-                Komut = New OleDbCommand(Sorgu, VeriKaynagi)
+                Dim Komut As New OleDbCommand(text, VeriKaynagi)
                 Komut.ExecuteNonQuery()
                 VeriKaynagi.Close()
             End Using
@@ -276,7 +269,6 @@ Public Class Ziller
         Try
             Veriislesettings = True
             Dim sb As New StringBuilder()
-            Dim files = Directory.GetFiles(Application.StartupPath, "settings.txt")
             ' Truncating first means the file holds only this one text plus two blank lines, with
             ' nothing left from older settings.
             File.Create("settings.txt").Dispose()
@@ -335,10 +327,8 @@ Public Class Ziller
     Public Function verisiltumu(ByVal text As String) As Boolean
         Try
             Verisiltumu = True
-            Dim dosyayolu As String
-            dosyayolu = "kayit.txt"
             ' Creating the file again empties kayit.txt, which deletes every record at once.
-            File.Create(dosyayolu).Dispose()
+            File.Create("kayit.txt").Dispose()
 
 
         Catch ex As Exception
