@@ -236,7 +236,6 @@ Public Class FieldParser
     Private Shared ReadOnly IntervalOf() As eDateInterval = {eDateInterval.year, 0, eDateInterval.month, 0, eDateInterval.day, eDateInterval.week, 0, eDateInterval.hour, eDateInterval.minute, eDateInterval.seconds}
 
     Public Function DbDateAdd(ByVal dateinterval As DateInterval, ByVal number As Double, ByVal value As String) As String
-        Dim ret As String = ""
         Try
 
             If Not mdbtype = edbtype.Access Then
@@ -293,8 +292,7 @@ Public Class FieldParser
         Else
 
         End If
-        Dim localret As String = Nothing
-        Return localret
+        Return Nothing
     End Function
 
     Public Function FieldIsBoolean(ByVal Fieldname As String, ByVal Condition As Boolean, ByVal comparisionoperator As eComparisionOperator) As String

@@ -126,7 +126,6 @@ End Class
 Public Class ClsValueParser
 
     Public Shared Function BooleanValue(ByVal Value As Object) As Object
-        Dim retuenvalue As Object = Nothing
         Try
             If AppState.AppState2.ValidationCode = 3 Or AppState.AppState2.SessionStatus = 4 Then
                 If IsDBNull(Value) Then Value = 0
@@ -144,7 +143,6 @@ Public Class ClsValueParser
     End Function
 
     Public Shared Function GetdbDate() As String
-        Dim RW_Main_Date As String = ""
         Try
             If AppState.AppState2.ValidationCode = 3 Or AppState.AppState2.SessionStatus = 4 Then
                 Return "SELECT GETDATE() AS Date_time,"
