@@ -110,7 +110,7 @@ Partial Public Class frmAMCExpired
 
     Private Sub callMain()
         Try
-            AppAccessors.Forms.frmMain.Show()
+            My.Forms.frmMain.Show()
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Name)
         End Try
@@ -118,7 +118,7 @@ Partial Public Class frmAMCExpired
     Private Sub btnRegister_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRegister.Click
         Try
             Me.Cursor = Cursors.WaitCursor
-            AppAccessors.Forms.frmRegister.Show()
+            My.Forms.frmRegister.Show()
             Me.Cursor = Cursors.Arrow
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Me.Name)

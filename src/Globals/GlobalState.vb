@@ -78,17 +78,6 @@ Public Module AppMessages
     Public Const msgcaption As String = "Control Panel"
 End Module
 
-''' <summary>
-''' My.Forms under the name that frmAMCExpired uses.
-''' </summary>
-Friend Module AppAccessors
-    Friend ReadOnly Property Forms As My.MyProject.MyForms
-        Get
-            Return My.Forms
-        End Get
-    End Property
-End Module
-
 Public Interface IMaster
     Function wf_Isvalid() As Boolean
     Sub wp_Add()
